@@ -29,7 +29,7 @@ Public Class Form1
     Private Sub Form1_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' VB.NET close other form from current winods form
         shiftOn = False
-        ' Setting this ends a pending WaitMsec and the main loop unless non-stop mode is on. The
+        ' Setting this ends a pending WaitMsec and the main loop, in non-stop mode too. The
         ' forms are closed inside Try because they may already be closed.
         EmergencyStop = True
         Try
@@ -1339,8 +1339,7 @@ Public Class Form1
 
             End Try
             Try
-                ' Once this form is hidden, EmergencyStop ends the pending wait and the loop,
-                ' unless non-stop mode is on.
+                ' Once this form is hidden, EmergencyStop ends the pending wait and the loop.
                 If Me.Visible = False Then
                     EmergencyStop = True
                 End If
@@ -1361,7 +1360,7 @@ Public Class Form1
 
             End If
 
-        Loop Until ((LimitTime.sec < 0 Or exeMode.loopNum < 0 Or EmergencyStop = True) And exeMode.modeNonStop = False)
+        Loop Until ((LimitTime.sec < 0 Or exeMode.loopNum < 0) And exeMode.modeNonStop = False) Or EmergencyStop = True
 
     End Sub
 
@@ -1597,8 +1596,9 @@ Public Class Form1
         Dim buff As String
         str = ""
 
-        str = str & "infoImgFile0.pos" & "," & infoImgFile0.pos.X & "," & infoImgFile0.pos.Y & vbCrLf
+        ' The path comes first: loading it runs setMainImg, which moves the origin spinners.
         str = str & "infoImgFile0.path" & "," & infoImgFile0.path & vbCrLf
+        str = str & "infoImgFile0.pos" & "," & infoImgFile0.pos.X & "," & infoImgFile0.pos.Y & vbCrLf
         'imgSize
         str = str & "infoImgFile0.imgSize" & "," & infoImgFile0.imgSize.Width & "," & infoImgFile0.imgSize.Height & vbCrLf
         str = str & "infoImgFile0.th" & "," & infoImgFile0.th & vbCrLf
@@ -1795,7 +1795,7 @@ Public Class Form1
                 infoString.posTelop.X = buf(1)
                 infoString.posTelop.Y = buf(2)
                 Form2.nudPosTelopX.Value = infoString.posTelop.X
-                Form2.nudPosTelopY.Value = infoString.posTelop.Y
+                Form2.nudPosTelopY.Value = buf(2)
         End Select
     End Sub
 
@@ -1807,7 +1807,7 @@ Public Class Form1
                 infoImgFile0.pos.X = buf(1)
                 infoImgFile0.pos.Y = buf(2)
                 Form2.nudPosOrgX1.Value = infoImgFile0.pos.X
-                Form2.nudPosOrgY1.Value = infoImgFile0.pos.Y
+                Form2.nudPosOrgY1.Value = buf(2)
 
             Case "path"
                 infoImgFile0.path = buf(1)

@@ -43,8 +43,10 @@ Public Class Form2
         rbtnSubImg_Front.Checked = True
         nudPosOrgX1.Value = Form1.infoImgFile0.pos.X
         nudPosOrgY1.Value = Form1.infoImgFile0.pos.Y
-        nudPosTelopX.Value = Form1.infoString.posTelop.X
-        nudPosTelopY.Value = Form1.infoString.posTelop.Y
+        ' Setting X writes both spinners into posTelop, so Y is taken from a copy.
+        Dim posTelop As Point = Form1.infoString.posTelop
+        nudPosTelopX.Value = posTelop.X
+        nudPosTelopY.Value = posTelop.Y
         pbxImgFile1.SizeMode = PictureBoxSizeMode.StretchImage
         lblFontColor.Text = "   "
         tbxString1.Text = "テロップ"

@@ -43,9 +43,9 @@ Public Class Form3
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
             ' mousePoint is the press point in client coordinates. Adding the cursor's offset from
             ' it keeps that point under the cursor. The picture box sits at the origin, so its
-            ' event coordinates match the form's.
+            ' event coordinates match the form's. Top moves after X is written, since writing X
+            ' places the form at both spinners again.
             Me.Left += e.X - Me.mousePoint.X
-            Me.Top += e.Y - Me.mousePoint.Y
 
             ' Only the value written back is clamped to 0..display width. The window itself can
             ' still move past the edge. For example, with a width of 1920, a Left of 2000 is
@@ -60,6 +60,7 @@ Public Class Form3
                 End If
             End If
 
+            Me.Top += e.Y - Me.mousePoint.Y
             If Me.Top < 0 Then
                 ToolDecorator.Form2.nudPosOrgY1.Value = 0
             Else
