@@ -15,7 +15,11 @@ Public Class JobTests
         Assert.Equal({"Nomal", "Bold", "Italic", "BoldItalic"}, f.Form2.lbxStyle.Items.Cast(Of String)().Select(Function(s) s.Trim()))
         Assert.Equal(51, f.Form2.lbxFontColor.SelectedIndex)
         Assert.Equal("GReen", f.Form2.lbxFontColor.SelectedItem)
-        Assert.Equal(New Point(133, 109), f.Form1.infoString.posTelop)
+        ' The caption keeps its designer place (scaled to the font) as its default position.
+        Dim posTelop = f.Form1.infoString.posTelop
+        Assert.Equal(New Point(f.Form2.nudPosTelopX.Value, f.Form2.nudPosTelopY.Value), posTelop)
+        Assert.Equal(posTelop, f.Form1.lblTelop.Location)
+        Assert.True(posTelop.Y > 0)
     End Sub
 
     <Fact>
