@@ -1009,6 +1009,14 @@ Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Mono raises PreviewKeyDown only from its own message loop, not from the DoEvents that main
+    ''' runs on. During a run Escape therefore arrives here and raises EmergencyStop: main returns
+    ''' and the 実行 handler closes the windows.
+    ''' </summary>
+    Private Sub tbx_KeyDown(sender As Object, e As KeyEventArgs) Handles tbx.KeyDown
+        If e.KeyCode = Keys.Escape Then EmergencyStop = True
+    End Sub
     Sub getDisplayInfo()
 
         ' Screen.FromControl picks the monitor that holds the largest part of this form.

@@ -572,12 +572,13 @@ Public Class Form2
     Sub setMainImg()
         Application.DoEvents()
         pbxImgFile0.SizeMode = PictureBoxSizeMode.StretchImage
-        ' This Bitmap is shared by both picture boxes and keeps the file open while it lives.
+        ' This Bitmap keeps the file open while it lives. Form3 shows a copy, since Mono paints a
+        ' 24-bit JPEG only where a picture box stretches it.
         Dim bmp As New Bitmap(Form1.infoImgFile0.path)
         Form1.infoImgFile0.imgSize = New Size(bmp.Width, bmp.Height)
         pbxImgFile0.Image = bmp
         Form3.FormBorderStyle = FormBorderStyle.None
-        Form3.pbxImgFileOrg.Image = bmp
+        Form3.pbxImgFileOrg.Image = New Bitmap(bmp)
         ' AutoSize makes pbxImgFileOrg exactly the image size, and that size caps the telop
         ' spinners below so the telop stays on the image.
         Form3.pbxImgFileOrg.SizeMode = PictureBoxSizeMode.AutoSize

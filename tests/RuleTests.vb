@@ -183,16 +183,24 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub EscapeInTheHiddenTextBoxClosesEverything()
+    Public Sub EscapeInTheHiddenTextBoxDuringARunClosesEverything()
         Dim f = Ready()
-        Dim windows As Form() = {f.Form1, f.Form2, f.Form4}
-        f.Form1.main_SetUp()
+        Dim windows As Form() = {f.Form1, f.Form3, f.Form4}
         Dim tbx = f.Form1.tbx
+        Dim started = Now
         Watch(Function()
-                  If tbx.IsDisposed Then Return 0
-                  Raise(tbx, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Escape))
+                  If f.Form2.flgExeOn AndAlso Not tbx.IsDisposed Then Raise(tbx, "OnKeyDown", New KeyEventArgs(Keys.Escape))
                   Return 0
-              End Function, Sub() f.Form1.main())
+              End Function, Sub() f.Form2.btnExe.PerformClick())
+        Assert.InRange((Now - started).TotalSeconds, 0, 1.5)
+        Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
+    End Sub
+
+    <Fact>
+    Public Sub EscapeOutsideARunClosesEverything()
+        Dim f = Start()
+        Dim windows As Form() = {f.Form1, f.Form2}
+        Raise(f.Form1.tbx, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Escape))
         Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
     End Sub
 End Class
