@@ -160,16 +160,49 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub EndDuringARunEndsTheLoopAndClosesTheOverlay()
+    Public Sub EndDuringANonStopRunEndsTheLoopAndClosesTheOverlay()
         Dim f = Ready()
-        Dim windows As Form() = {f.Form1, f.Form3, f.Form4}
         f.Form2.rbtnNonStop.Checked = True
+        Assert.InRange(RunFromExeUntil(Sub() f.Form2.btnEnd.PerformClick()), 0.3, 3)
+    End Sub
+
+    <Fact>
+    Public Sub EscapeInTheHiddenTextBoxDuringARunClosesEverything()
+        Dim f = Ready()
+        Dim tbx = f.Form1.tbx
+        Assert.InRange(RunFromExeUntil(Sub() Raise(tbx, "OnKeyDown", New KeyEventArgs(Keys.Escape))), 0.3, 1.5)
+    End Sub
+
+    ''' <summary>
+    ''' Presses 実行, calls stopIt from 300 ms into the run, checks that the overlay, the preview and
+    ''' the sub image are closed afterwards, and returns the seconds the run took.
+    ''' </summary>
+    Private Shared Function RunFromExeUntil(stopIt As Action) As Double
+        Dim f = App
+        Dim windows As Form() = {f.Form1, f.Form3, f.Form4}
         Dim started = Now
         Watch(Function()
-                  If (Now - started).TotalMilliseconds > 300 AndAlso f.Form2.flgExeOn Then f.Form2.btnEnd.PerformClick()
+                  If (Now - started).TotalMilliseconds > 300 AndAlso f.Form2.flgExeOn AndAlso Not f.Form1.IsDisposed Then stopIt()
                   Return 0
               End Function, Sub() f.Form2.btnExe.PerformClick())
-        Assert.InRange((Now - started).TotalSeconds, 0.3, 3)
+        Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
+        Return (Now - started).TotalSeconds
+    End Function
+
+    <Fact>
+    Public Sub EscapeOutsideARunClosesEverything()
+        Dim f = Start()
+        Dim windows As Form() = {f.Form1, f.Form2}
+        Raise(f.Form1.tbx, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Escape))
+        Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheOverlayClosesThePreviewAndTheSubImage()
+        Dim f = WithMain(100, 80)
+        WithSub(20, 10)
+        Dim windows As Form() = {f.Form1, f.Form3, f.Form4}
+        f.Form1.Close()
         Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
     End Sub
 
@@ -179,28 +212,6 @@ Public Class RuleTests
         Dim windows As Form() = {f.Form1, f.Form2}
         f.Form1.EmergencyStop = True
         Pump(1300)
-        Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
-    End Sub
-
-    <Fact>
-    Public Sub EscapeInTheHiddenTextBoxDuringARunClosesEverything()
-        Dim f = Ready()
-        Dim windows As Form() = {f.Form1, f.Form3, f.Form4}
-        Dim tbx = f.Form1.tbx
-        Dim started = Now
-        Watch(Function()
-                  If f.Form2.flgExeOn AndAlso Not tbx.IsDisposed Then Raise(tbx, "OnKeyDown", New KeyEventArgs(Keys.Escape))
-                  Return 0
-              End Function, Sub() f.Form2.btnExe.PerformClick())
-        Assert.InRange((Now - started).TotalSeconds, 0, 1.5)
-        Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
-    End Sub
-
-    <Fact>
-    Public Sub EscapeOutsideARunClosesEverything()
-        Dim f = Start()
-        Dim windows As Form() = {f.Form1, f.Form2}
-        Raise(f.Form1.tbx, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Escape))
         Assert.All(windows, Sub(w) Assert.True(w.IsDisposed))
     End Sub
 End Class
