@@ -1630,7 +1630,7 @@ Public Class Form1
         str = str & "infoString.posTelop" & "," & infoString.posTelop.X & "," & infoString.posTelop.Y & vbCrLf
         '-----
         str = str & "exeMode.modeLoop" & "," & exeMode.modeLoop & vbCrLf
-        str = str & "exeMode.loopNum" & "," & exeMode.loopNum & vbCrLf
+        str = str & "exeMode.loopNum" & "," & Form2.nudLoopNum.Value & vbCrLf
         str = str & "exeMode.modeTime" & "," & exeMode.modeTime & vbCrLf
         str = str & "exeMode.TimeSec" & "," & exeMode.TimeSec & vbCrLf
         str = str & "exeMode.modeNonStop" & "," & exeMode.modeNonStop & vbCrLf

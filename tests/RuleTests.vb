@@ -45,6 +45,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub SaveAfterALoopRunKeepsTheLoopCountSetBeforeIt()
+        Dim f = Ready()
+        f.Form2.nudLoopNum.Value = 6
+        Watch(Function() 0, Sub() f.Form2.btnExe.PerformClick())
+        f.Form2.ToolStripLabel4.PerformClick()
+        Dim titles = Watch(Function() f.Form2.Text, Sub() f.Form2.ToolStripLabel5.PerformClick())
+        Assert.Contains(titles, Function(t) t.EndsWith("設定読み出し完了"))
+        Assert.Equal(6D, f.Form2.nudLoopNum.Value)
+    End Sub
+
+    <Fact>
     Public Sub LoopModeEndsAfterLoopNumPlusOneWraps()
         Dim f = Ready()
         f.Form1.main_SetUp()
