@@ -171,21 +171,10 @@ Public Class JobTests
             .nudTimeSec.Value = 7
             .rbtnSubImg_Back.Checked = True
             .ToolStripLabel4.PerformClick()
-
-            .nudPosOrgX1.Value = 1
-            .nudPosOrgY1.Value = 2
-            .nudPosTelopX.Value = 3
-            .nudPosTelopY.Value = 4
-            .nudPosImgX1.Value = 0
-            .nudPosImgY1.Value = 0
-            .tbxString1.Text = "other"
-            .lbxStyle.SelectedIndex = 0
-            .nudHosei1_Th.Value = 236
-            .rbtnMoveR2L.Checked = True
-            .rbtnMoveR2L_SubImg.Checked = True
-            .rbtnLoopNum.Checked = True
-            .nudTimeSec.Value = 9
-            .rbtnSubImg_Front.Checked = True
+        End With
+        ' A new start, as after ending the program: Form4 is shown for the first time by the load.
+        Start()
+        With f.Form2
             Dim titles = Watch(Function() .Text, Sub() .ToolStripLabel5.PerformClick())
             Assert.Contains(titles, Function(t) t.EndsWith("設定読み出し完了"))
         End With
