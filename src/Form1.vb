@@ -1152,17 +1152,20 @@ Public Class Form1
     End Sub
     Sub setFrontBack()
 
-        ' The window given TopMost last goes above the other. DoEvents lets the first change be
-        ' processed before the second one. For front, Form4 ends above this form; otherwise only
-        ' this form stays topmost.
+        ' The window given TopMost last is then brought to the front, above the other, since
+        ' setting TopMost to a value it already has moves nothing. DoEvents lets the first change
+        ' be processed before the second one. For front, Form4 ends above this form; otherwise
+        ' only this form stays topmost.
         If infoImgFile1.front Then
             Me.TopMost = True
             System.Windows.Forms.Application.DoEvents()
             Form4.TopMost = infoImgFile1.front
+            Form4.BringToFront()
         Else
             Form4.TopMost = infoImgFile1.front
             System.Windows.Forms.Application.DoEvents()
             Me.TopMost = True
+            Me.BringToFront()
 
         End If
 
