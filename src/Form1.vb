@@ -1030,11 +1030,12 @@ Public Class Form1
 
     ''' <summary>
     ''' main returns only after its loop ends, with events pumped the whole time. Everything is then
-    ''' closed, so one run ends the application.
+    ''' closed, so one run ends the application. Without an image file nothing runs or closes, and
+    ''' the settings can be mended.
     ''' </summary>
     Private Sub btnExe_Click(sender As Object, e As EventArgs) Handles btnExe.Click
 
-        main_SetUp()
+        If Not main_SetUp() Then Exit Sub
         main()
         Form3.Close()
         Form2.Close()
@@ -1051,7 +1052,8 @@ Public Class Form1
         Form2.Show()
 
     End Sub
-    Sub main_SetUp()
+    ''' <summary>Returns False, with nothing run, when no image file exists.</summary>
+    Function main_SetUp() As Boolean
 
         ' The border and caption are removed and the form is sized to the main image, so the image
         ' fills the window exactly.
@@ -1085,11 +1087,13 @@ Public Class Form1
         If (System.IO.File.Exists(infoImgFile0.path)) Then
 
         ElseIf System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory() & "\img\img.jpg") Then
-
+            ' The default image stands in for a main image file that is gone. Path.Combine names it
+            ' with the system's separator, which Bitmap needs under Mono.
+            infoImgFile0.path = System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "img", "img.jpg")
         Else
             ' Stops here if no image file exists, before any Bitmap is created.
             MsgBox("イメージファイルが存在しません")
-            Exit Sub
+            Return False
         End If
 
         Dim bmp As New  _
@@ -1148,8 +1152,9 @@ Public Class Form1
         lblTelop.BringToFront()
         tbx.Focus()
         shiftOn = True
+        Return True
 
-    End Sub
+    End Function
     Sub setFrontBack()
 
         ' The window given TopMost last is then brought to the front, above the other, since

@@ -413,8 +413,7 @@ Public Class Form2
         ' flgExeOn stays True while Form1.main runs. During that time btnEnd only raises
         ' EmergencyStop, and the windows are closed here once main returns.
         flgExeOn = True
-        Form1.main_SetUp()
-        Form1.main()
+        If Form1.main_SetUp() Then Form1.main()
 
         If Form1.EmergencyStop Then
             ' Each Close has its own Try so one failure does not keep the other windows open.

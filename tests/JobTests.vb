@@ -119,6 +119,12 @@ Public Class JobTests
         Assert.Contains(xs, Function(x) x < 0)
         Assert.Equal(-1, f.Form1.exeMode.loopNum)
         Assert.False(f.Form1.EmergencyStop)
+        ' With the main image gone, the next run takes img\img.jpg from the working folder.
+        File.Delete(f.Form1.infoImgFile0.path)
+        Directory.CreateDirectory(Path.Combine(Folder, "img"))
+        Jpeg(Path.Combine("img", "img.jpg"), 40, 30, Color.Red)
+        Watch(Function() 0, Sub() f.Form2.btnExe.PerformClick())
+        Assert.Equal(New Size(40, 30), f.Form1.BackgroundImage.Size)
     End Sub
 
     <Fact>
