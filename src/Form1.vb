@@ -1791,7 +1791,8 @@ Public Class Form1
 
         Select Case sBuff(1)
             Case "str"
-                infoString.str = buf(1)
+                ' The caption may hold commas, so every field after the key is joined back.
+                infoString.str = String.Join(",", buf, 1, buf.Length - 1)
                 Form2.tbxString1.Text = infoString.str
             Case "fontSize"
                 infoString.fontSize = buf(1)

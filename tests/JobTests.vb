@@ -168,7 +168,7 @@ Public Class JobTests
             .nudPosTelopY.Value = 22
             .nudPosImgX1.Value = 5
             .nudPosImgY1.Value = 6
-            .tbxString1.Text = "kept"
+            .tbxString1.Text = "kept, with a comma"
             .lbxStyle.SelectedIndex = 2
             .nudHosei1_Th.Value = 245
             .rbtnMoveU2D.Checked = True
@@ -188,7 +188,7 @@ Public Class JobTests
             Assert.Equal(New Point(30, 40), .infoImgFile0.pos)
             Assert.Equal(New Point(11, 22), .infoString.posTelop)
             Assert.Equal(New Point(5, 6), .infoImgFile1.pos)
-            Assert.Equal("kept", .infoString.str)
+            Assert.Equal("kept, with a comma", .infoString.str)
             Assert.Equal(2, .infoString.fontStyle)
             Assert.Equal(245, .infoImgFile1.th)
             Assert.True(.exeMode.move.U2D)
@@ -203,7 +203,7 @@ Public Class JobTests
             Assert.Equal(30D, .nudPosOrgX1.Value)
             Assert.Equal(40D, .nudPosOrgY1.Value)
             Assert.Equal(22D, .nudPosTelopY.Value)
-            Assert.Equal("kept", .tbxString1.Text)
+            Assert.Equal("kept, with a comma", .tbxString1.Text)
             Assert.True(.rbtnMoveU2D.Checked)
             Assert.True(.rbtnLoopTime.Checked)
             Assert.True(.rbtnSubImg_Back.Checked)
