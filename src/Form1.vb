@@ -108,6 +108,7 @@ Public Class Form1
         infoColor(i).G = 235
         infoColor(i).B = 205
 
+        i = i + 1
         infoColor(i).name = "Blue"
         infoColor(i).R = 0
         infoColor(i).G = 0
@@ -154,7 +155,7 @@ Public Class Form1
         infoColor(i).name = "CoRal"
         infoColor(i).R = 255
         infoColor(i).G = 127
-        infoColor(i).B = 8
+        infoColor(i).B = 80
 
         i = i + 1
         infoColor(i).name = "CoRnfloweRBlue"
@@ -611,6 +612,8 @@ Public Class Form1
         infoColor(i).R = 245
         infoColor(i).G = 255
         infoColor(i).B = 250
+
+        i = i + 1
         infoColor(i).name = "MistyRose"
         infoColor(i).R = 255
         infoColor(i).G = 228
@@ -721,7 +724,7 @@ Public Class Form1
         infoColor(i).name = "Plum"
         infoColor(i).R = 221
         infoColor(i).G = 160
-        infoColor(i).B = 21
+        infoColor(i).B = 221
 
         i = i + 1
         infoColor(i).name = "PowdeRBlue"
@@ -758,6 +761,8 @@ Public Class Form1
         infoColor(i).R = 139
         infoColor(i).G = 69
         infoColor(i).B = 19
+
+        i = i + 1
         infoColor(i).name = "Salmon"
         infoColor(i).R = 250
         infoColor(i).G = 128
@@ -960,11 +965,11 @@ Public Class Form1
 
         cnt = setCol()
 
-        For j = 0 To cnt - 1
+        For j = 0 To cnt
             Form2.lbxFontColor.Items.Add(infoColor(j).name)
         Next
 
-        Form2.lbxFontColor.SetSelected(51, True)
+        Form2.lbxFontColor.SetSelected(52, True)
 
         getDisplayInfo()
 

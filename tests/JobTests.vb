@@ -13,7 +13,7 @@ Public Class JobTests
         Assert.Equal(regular, f.Form2.lbxFont.Items.Cast(Of String)())
         Assert.Equal(101, f.Form2.lbxFont.SelectedIndex)
         Assert.Equal({"Nomal", "Bold", "Italic", "BoldItalic"}, f.Form2.lbxStyle.Items.Cast(Of String)().Select(Function(s) s.Trim()))
-        Assert.Equal(51, f.Form2.lbxFontColor.SelectedIndex)
+        Assert.Equal(52, f.Form2.lbxFontColor.SelectedIndex)
         Assert.Equal("GReen", f.Form2.lbxFontColor.SelectedItem)
         ' The caption keeps its designer place (scaled to the font) as its default position.
         Dim posTelop = f.Form1.infoString.posTelop
