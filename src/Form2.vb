@@ -465,7 +465,9 @@ Public Class Form2
             Form1.exeMode.move.U2D = False
             Form1.exeMode.move.D2U = False
             Form1.exeMode.move.L2R = False
+            ' A caption that stays never wraps, so the loop count is dropped with its button.
             rbtnLoopNum.Checked = False
+            Form1.exeMode.modeLoop = False
             Form1.exeMode.move.Random = False
         End If
     End Sub
@@ -575,8 +577,11 @@ Public Class Form2
         ' 24-bit JPEG only where a picture box stretches it.
         Dim bmp As New Bitmap(Form1.infoImgFile0.path)
         Form1.infoImgFile0.imgSize = New Size(bmp.Width, bmp.Height)
+        ' The bitmaps of an earlier choice are released, and with them its file.
+        If pbxImgFile0.Image IsNot Nothing Then pbxImgFile0.Image.Dispose()
         pbxImgFile0.Image = bmp
         Form3.FormBorderStyle = FormBorderStyle.None
+        If Form3.pbxImgFileOrg.Image IsNot Nothing Then Form3.pbxImgFileOrg.Image.Dispose()
         Form3.pbxImgFileOrg.Image = New Bitmap(bmp)
         ' AutoSize makes pbxImgFileOrg exactly the image size, and that size caps the telop
         ' spinners below so the telop stays on the image.
