@@ -1089,12 +1089,13 @@ Public Class Form1
         Me.Left = fPos.X
         Me.Top = fPos.Y
 
+        ' The default image stands in for a main image file that is gone. Path.Combine names it
+        ' with the system's separator, which Bitmap needs under Mono.
+        Dim defaultImg As String = System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "img", "img.jpg")
         If (System.IO.File.Exists(infoImgFile0.path)) Then
 
-        ElseIf System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory() & "\img\img.jpg") Then
-            ' The default image stands in for a main image file that is gone. Path.Combine names it
-            ' with the system's separator, which Bitmap needs under Mono.
-            infoImgFile0.path = System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "img", "img.jpg")
+        ElseIf System.IO.File.Exists(defaultImg) Then
+            infoImgFile0.path = defaultImg
         Else
             ' Stops here if no image file exists, before any Bitmap is created.
             MsgBox("イメージファイルが存在しません")
