@@ -4,27 +4,27 @@ Public Class Form3
     Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = "設定用　仮表示"
 
-        Me.lblTelop.Location = New System.Drawing.Point(ToolDecorator.Form1.lblTelop.Location.X, ToolDecorator.Form1.lblTelop.Location.Y)
-        Me.lblTelop.Text = ToolDecorator.Form2.tbxString1.Text
+        Me.lblTelop.Location = New Point(Form1.lblTelop.Location.X, Form1.lblTelop.Location.Y)
+        Me.lblTelop.Text = Form2.tbxString1.Text
 
 
         'pbxImgFileOrg位置はスクリーン原点
-        Me.pbxImgFileOrg.Location = New System.Drawing.Point(0, 0)
-        ToolDecorator.Form4.TopMost = True
+        Me.pbxImgFileOrg.Location = New Point(0, 0)
+        Form4.TopMost = True
 
     End Sub
 
     Public Sub setTelopFont()
         'フォント名の設定
-        Select Case ToolDecorator.Form1.infoString.fontStyle
+        Select Case Form1.infoString.fontStyle
             Case 0
-                Me.lblTelop.Font = New System.Drawing.Font(ToolDecorator.Form1.listFont(ToolDecorator.Form1.infoString.fontNo), ToolDecorator.Form1.infoString.fontSize)
+                Me.lblTelop.Font = New System.Drawing.Font(Form1.listFont(Form1.infoString.fontNo), Form1.infoString.fontSize)
             Case 1
-                Me.lblTelop.Font = New System.Drawing.Font(ToolDecorator.Form1.listFont(ToolDecorator.Form1.infoString.fontNo), ToolDecorator.Form1.infoString.fontSize, FontStyle.Bold)
+                Me.lblTelop.Font = New System.Drawing.Font(Form1.listFont(Form1.infoString.fontNo), Form1.infoString.fontSize, FontStyle.Bold)
             Case 2
-                Me.lblTelop.Font = New System.Drawing.Font(ToolDecorator.Form1.listFont(ToolDecorator.Form1.infoString.fontNo), ToolDecorator.Form1.infoString.fontSize, FontStyle.Italic)
+                Me.lblTelop.Font = New System.Drawing.Font(Form1.listFont(Form1.infoString.fontNo), Form1.infoString.fontSize, FontStyle.Italic)
             Case 3
-                Me.lblTelop.Font = New System.Drawing.Font(ToolDecorator.Form1.listFont(ToolDecorator.Form1.infoString.fontNo), ToolDecorator.Form1.infoString.fontSize, FontStyle.Bold Or FontStyle.Italic)
+                Me.lblTelop.Font = New System.Drawing.Font(Form1.listFont(Form1.infoString.fontNo), Form1.infoString.fontSize, FontStyle.Bold Or FontStyle.Italic)
             Case Else
                 Return
         End Select
@@ -51,23 +51,23 @@ Public Class Form3
             ' still move past the edge. For example, with a width of 1920, a Left of 2000 is
             ' written as 1920.
             If Me.Left < 0 Then
-                ToolDecorator.Form2.nudPosOrgX1.Value = 0
+                Form2.nudPosOrgX1.Value = 0
             Else
-                If ToolDecorator.Form1.infoDisplay.width < Me.Left Then
-                    ToolDecorator.Form2.nudPosOrgX1.Value = ToolDecorator.Form1.infoDisplay.width
+                If Form1.infoDisplay.width < Me.Left Then
+                    Form2.nudPosOrgX1.Value = Form1.infoDisplay.width
                 Else
-                    ToolDecorator.Form2.nudPosOrgX1.Value = Me.Left
+                    Form2.nudPosOrgX1.Value = Me.Left
                 End If
             End If
 
             Me.Top += e.Y - Me.mousePoint.Y
             If Me.Top < 0 Then
-                ToolDecorator.Form2.nudPosOrgY1.Value = 0
+                Form2.nudPosOrgY1.Value = 0
             Else
-                If ToolDecorator.Form1.infoDisplay.height < Me.Top Then
-                    ToolDecorator.Form2.nudPosOrgY1.Value = ToolDecorator.Form1.infoDisplay.height
+                If Form1.infoDisplay.height < Me.Top Then
+                    Form2.nudPosOrgY1.Value = Form1.infoDisplay.height
                 Else
-                    ToolDecorator.Form2.nudPosOrgY1.Value = Me.Top
+                    Form2.nudPosOrgY1.Value = Me.Top
                 End If
 
             End If
