@@ -987,7 +987,7 @@ Public Class Form1
         Timer1.Start()
 
     End Sub
-    Private Sub Button1_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) _
+    Private Sub tbx_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) _
         Handles tbx.PreviewKeyDown
         Try
 
