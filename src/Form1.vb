@@ -1110,7 +1110,6 @@ Public Class Form1
         ' colour out of the window, so the desktop shows through.
         bmp.MakeTransparent(c)
         Me.BackgroundImage = bmp
-        Me.BackgroundImage = bmp
         ' The back colour equals the key, so any part of the window not covered by the image is
         ' see-through as well.
         Me.BackColor = c
@@ -1144,13 +1143,13 @@ Public Class Form1
         ' fontStyle values outside 0 to 3 leave the label's current font in place.
         Select Case (infoString.fontStyle)
             Case 0
-                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), Int(infoString.fontSize))
+                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), infoString.fontSize)
             Case 1
-                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), Int(infoString.fontSize), FontStyle.Bold)
+                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), infoString.fontSize, FontStyle.Bold)
             Case 2
-                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), Int(infoString.fontSize), FontStyle.Italic)
+                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), infoString.fontSize, FontStyle.Italic)
             Case 3
-                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), Int(infoString.fontSize), FontStyle.Bold Or FontStyle.Italic)
+                lblTelop.Font = New System.Drawing.Font(listFont(infoString.fontNo), infoString.fontSize, FontStyle.Bold Or FontStyle.Italic)
         End Select
 
         lblTelop.Visible = True
