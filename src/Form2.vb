@@ -274,7 +274,7 @@ Public Class Form2
     ' 画像位置　調整　原点設定　X
     '-------------------------------------------------------------------
 
-    Private Sub nudPosOrgX_ValueChanged(sender As Object, e As EventArgs) Handles nudPosOrgX1.ValueChanged, nudPosOrgX1.ValueChanged
+    Private Sub nudPosOrgX_ValueChanged(sender As Object, e As EventArgs) Handles nudPosOrgX1.ValueChanged
         ' Both spinners are read, so a change to either one moves Form1 and Form3 to the full new
         ' origin.
         Form1.infoImgFile0.pos.X = nudPosOrgX1.Value
@@ -826,7 +826,7 @@ Public Class Form2
             strHosei = "                           設定読み出し失敗"
         End If
         Text = strOld & strHosei
-        Form1.WaitMsec((600))
+        Form1.WaitMsec(600)
         Text = strOld
     End Sub
 
@@ -847,7 +847,7 @@ Public Class Form2
             strHosei = "                           設定保存失敗"
         End If
         Text = strOld & strHosei
-        Form1.WaitMsec((600))
+        Form1.WaitMsec(600)
         Text = strOld
     End Sub
 
