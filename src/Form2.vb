@@ -810,7 +810,7 @@ Public Class Form2
     Private Sub ToolStripLabel5_Click(sender As Object, e As EventArgs) Handles ToolStripLabel5.Click
         ' The settings file lives in the current working directory, which need not be the program
         ' folder.
-        Dim fits As String = System.IO.Directory.GetCurrentDirectory() & "\tmd.cnf"
+        Dim confPath As String = System.IO.Directory.GetCurrentDirectory() & "\tmd.cnf"
         Dim str As String
         Dim strOld As String
         Dim strHosei As String
@@ -819,7 +819,7 @@ Public Class Form2
         ' The title is saved first so the result message appended below can be removed after 600
         ' ms.
         strOld = Text
-        If Form1.loadConf_Encry(fits, str) Then
+        If Form1.loadConf_Encry(confPath, str) Then
             Form1.loadConf_expand(str)
             strHosei = "                           設定読み出し完了"
         Else
@@ -831,7 +831,7 @@ Public Class Form2
     End Sub
 
     Private Sub ToolStripLabel4_Click(sender As Object, e As EventArgs) Handles ToolStripLabel4.Click
-        Dim fits As String = System.IO.Directory.GetCurrentDirectory() & "\tmd.cnf"
+        Dim confPath As String = System.IO.Directory.GetCurrentDirectory() & "\tmd.cnf"
         Dim str As String
         Dim strOld As String
         Dim strHosei As String
@@ -841,7 +841,7 @@ Public Class Form2
         ' ms.
         strOld = Text
         Form1.saveConf_MakeStr(str)
-        If Form1.saveConf_Encry(fits, str) Then
+        If Form1.saveConf_Encry(confPath, str) Then
             strHosei = "                           設定保存完了"
         Else
             strHosei = "                           設定保存失敗"
