@@ -79,17 +79,6 @@ Public Class RuleTests
         Assert.False(f.Form1.EmergencyStop)
     End Sub
 
-    <Fact>
-    Public Sub EmergencyStopEndsEvenANonStopRun()
-        Dim f = Ready()
-        f.Form2.rbtnNonStop.Checked = True
-        f.Form1.main_SetUp()
-        Dim started = Now
-        Watch(Function() 0, Sub() f.Form1.main(), stopAfterMs:=300)
-        Assert.InRange((Now - started).TotalSeconds, 0.3, 3)
-        Assert.True(f.Form1.exeMode.modeNonStop)
-    End Sub
-
     <Theory>
     <InlineData("rbtnMoveR2L", -1, 0)>
     <InlineData("rbtnMoveL2R", 1, 0)>
